@@ -80,9 +80,9 @@ Public Class Weather
         Dim temp2 As Decimal
 
         tmppresstemp = CDec(ABP) / 29.92D
-        tmptemp = 1.06804D - (CDec(TEMP) / 881.7564589D)
+        tmptemp = 1.06804D - (CDec(Me.TEMP) / 881.7564589D)
         ' Celsius, so 77 °F gives 25.
-        tmptemp2 = 0.5555556F * (TEMP - 32)
+        tmptemp2 = 0.5555556F * (Me.TEMP - 32)
         ' Dryness fraction. At RH 100 it is 0, every correction term drops out, and DP equals
         ' TEMP.
         tmppercent = 1 - 0.01F * RH
@@ -120,12 +120,12 @@ Public Class Weather
         temp2 = CDec(tmppercent ^ 2)
         AA = (49526.5D - (2776.38D * tmppercent) + (50.6445D * temp2)) - (0.440397D * tmppercent * temp2)
 
-        GR = CSng(2.712248F * RH * Exp(0.0355669F * TEMP)) / ABP
+        GR = CSng(2.712248F * RH * Exp(0.0355669F * Me.TEMP)) / ABP
 
         tmppercent = ABP ^ 2
         tmppresstemp = (0.295366D - (0.00950999D * CDec(ABP)) + (0.00162101D * tmppercent)) - (0.0000172464D * CDec(ABP) * tmppercent)
         ' At 59 °F this factor is about 1.0.
-        tmptemp = 1.13613D - (0.0022688D * (CDec(TEMP) + 1))
+        tmptemp = 1.13613D - (0.0022688D * (CDec(Me.TEMP) + 1))
         ADR = tmppresstemp * tmptemp * tmp
         tmppercent = 29.92D * tmppresstemp * tmptemp * tmp
         temp2 = CDec(tmppercent ^ 2)

@@ -1,0 +1,45 @@
+Namespace My
+    ' The window size and scale limits of this gauge; GaugeSettings.vb holds the settings all gauges share.
+    Partial Friend NotInheritable Class MySettings
+
+        <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("526")>
+        Public Property Width As Integer
+            Get
+                Return CType(Me("Width"), Integer)
+            End Get
+            Set(value As Integer)
+                Me("Width") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("417")>
+        Public Property Height As Integer
+            Get
+                Return CType(Me("Height"), Integer)
+            End Get
+            Set(value As Integer)
+                Me("Height") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("1.1")>
+        Public Property Max As Double
+            Get
+                Return CType(Me("Max"), Double)
+            End Get
+            Set(value As Double)
+                Me("Max") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("1")>
+        Public Property Min As Double
+            Get
+                Return CType(Me("Min"), Double)
+            End Get
+            Set(value As Double)
+                Me("Min") = value
+            End Set
+        End Property
+    End Class
+End Namespace
