@@ -20,5 +20,13 @@ namespace LandaLia
         {
             _observable = observable;
         }
+
+        /// <summary>
+        /// Subscribes the wrapped observable, passing its values, error and completion to Excel's observer.
+        /// </summary>
+        public IDisposable Subscribe(IExcelObserver observer)
+        {
+            return _observable.Subscribe(value => observer.OnNext(value), observer.OnError, observer.OnCompleted);
+        }
     }
 }

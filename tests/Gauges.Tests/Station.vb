@@ -51,7 +51,10 @@ Public NotInheritable Class Station
     ''' <summary>The server's end of the gauge's connection, accepted on first use.</summary>
     Public ReadOnly Property Link As NetworkStream
         Get
-            If _Client Is Nothing Then _Client = Listener.AcceptTcpClient()
+            If _Client Is Nothing Then
+                Assert.True(WaitFor(AddressOf Listener.Pending), "The gauge did not connect.")
+                _Client = Listener.AcceptTcpClient()
+            End If
             Return _Client.GetStream()
         End Get
     End Property

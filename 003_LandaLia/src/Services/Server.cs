@@ -9,7 +9,7 @@ namespace LandaLia.Services
     {
         #region VARIABLES
         /// <summary>
-        /// Static, so it is shared across Server instances and kept after a Server is disposed.
+        /// Static, so it is shared across Server instances; CloseClient clears it once the port is disposed.
         /// </summary>
         static AltaCom.Port _Client = null;
         #endregion
@@ -64,9 +64,10 @@ namespace LandaLia.Services
             try
             {
                 Client.RemoteDisconnect();
-                // The disposed port remains in the static field, so a later Client access returns
-                // the disposed object instead of a new one.
                 Client.Dispose();
+                // Cleared so that a later Client access builds a new port instead of returning the
+                // disposed one.
+                _Client = null;
                 return true;
             }
             catch (Exception)
