@@ -47,14 +47,14 @@ namespace ValbeLix.VpeInteractive {
 			return color.R | (color.G << 8) | (color.B << 16);
 		}
 		/// <summary>
-		/// Reverses ColorToInt by swapping red and blue into the order Color.FromArgb(int) expects.
-		/// Example: 0x563412 becomes 0x123456.
+		/// Reverses ColorToInt by swapping red and blue into the order Color.FromArgb(int) expects, as
+		/// an opaque colour. Example: 0x563412 becomes 0xFF123456.
 		/// </summary>
 		public static Color IntToColor(int value) {
 			int R = value & 0x00FF;
 			int G = value & 0xFF00;
 			int B = (int)(value >> 16) & 0x00FF;
-			return Color.FromArgb(R << 16 | G | B);
+			return Color.FromArgb(unchecked((int)0xFF000000) | R << 16 | G | B);
 		}
 	}
 

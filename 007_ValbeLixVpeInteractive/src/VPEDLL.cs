@@ -11,7 +11,7 @@ using System.Runtime.InteropServices;
 /// plays no part in binding and can be renamed freely. Changing a number makes the method call a
 /// different native function with no error at load time.
 /// </summary>
-internal class VPEDLL
+internal partial class VPEDLL
 {
 
 //////////////////////////////////////
