@@ -1,7 +1,9 @@
-// Puts a VpeControl on a form, builds an interactive document through it and prints what the control
-// reads back. Run it under a display (or xvfb-run).
+// Puts a VpeControl on a form, builds an interactive document through it, fills the helper objects
+// and prints what the control reads back. Run it under a display (or xvfb-run).
 using System;
 using System.Drawing;
+using System.IO;
+using System.Linq;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using ValbeLix.VpeInteractive;
@@ -12,7 +14,7 @@ static class Program
     static void Main()
     {
         Form form = new Form();
-        VpeControl vpe = new VpeControl { Dock = DockStyle.Fill };
+        EngineMessages vpe = new EngineMessages { Dock = DockStyle.Fill };
         form.Controls.Add(vpe);
         form.Show();
 
@@ -54,8 +56,54 @@ static class Program
             vpe.BottomLinePenSize, vpe.BottomLinePenColor, vpe.DividerStyle, vpe.AltDividerStyle);
         Console.WriteLine("CheckmarkColor: {0}, DateTimeIsUTC: {1}", vpe.CheckmarkColor, vpe.DateTimeIsUTC);
 
+        byte[] written = Enumerable.Range(1, 8).Select(i => (byte)(i * 11)).ToArray();
+        MemoryStream copy = new MemoryStream();
+        using (TVPEStream stream = vpe.CreateMemoryStream(4096))
+        {
+            stream.Write(written, 0, written.Length);
+            stream.WriteTo(copy);
+            Console.WriteLine("Stream: wrote {0}, read back {1}, equal: {2}, Length: {3}",
+                BitConverter.ToString(written), BitConverter.ToString(copy.ToArray()), written.SequenceEqual(copy.ToArray()), stream.Length);
+        }
+
+        TVPEChartData series = vpe.ChartDataCreate(1, 3);
+        series.AddLegend("ABP");
+        foreach (double abp in new[] { 29.92, 30.01, 29.87 })
+            series.AddValue(0, abp);
+        series.SetColor(0, Color.Blue);
+        series.SetLineStyle(0, PenStyle.Dash);
+
+        TVPEPolyLine line = vpe.PolyLine(3);
+        line.AddPoint(1, 6);
+        line.AddPoint(3, 5);
+        line.AddPoint(5, 6.5);
+        TVPETextBlock block = vpe.CreateTextBlock("Temp 77\nRH 50\nABP 29.92");
+        Console.WriteLine("Text block: {0} lines, {1} wide, {2} high", block.LineCount, block.Width, block.Height);
+        block.Width = 1;
+        Console.WriteLine("Text block at width 1: {0} lines, {1} high", block.LineCount, block.Height);
+        block.Delete();
+
+        vpe.ObjectClicked += (sender, e) => Console.WriteLine("ObjectClicked raised: ObjectID {0}", e.ObjectID);
+        vpe.Deliver("VpeObjectClicked", 7);
+
         vpe.CloseDoc();
         Console.WriteLine("IsOpen: {0}", vpe.IsOpen());
         form.Close();
+    }
+}
+
+/// <summary>
+/// Plays the engine's part for a message: registers it by name, as the engine does, and delivers it
+/// to the control's window procedure.
+/// </summary>
+class EngineMessages : VpeControl
+{
+    [DllImport("libvpei3273.so")]
+    static extern int RegisterWindowMessage(string name);
+
+    public void Deliver(string name, int wParam)
+    {
+        Message m = Message.Create(Handle, RegisterWindowMessage(")/$%!" + name), (IntPtr)wParam, IntPtr.Zero);
+        WndProc(ref m);
     }
 }

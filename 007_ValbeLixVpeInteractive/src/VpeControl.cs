@@ -2,6 +2,7 @@ using System;
 using System.ComponentModel;
 using System.Runtime.InteropServices;
 using System.Text;
+using System.Windows.Forms;
 
 namespace ValbeLix.VpeInteractive
 {
@@ -52,11 +53,7 @@ namespace ValbeLix.VpeInteractive
         public void OpenDoc()
         {
             ValidateDocIsClosed();
-            hDocument = VPEDLL.VpeOpenDoc(Handle, Text, 0);
-            if (hDocument == 0)
-            {
-                throw new InvalidOperationException(ErrorMessages.APIFailed);
-            }
+            hDocument = NotZero(VPEDLL.VpeOpenDoc(Handle, Text, 0));
         }
 
         /// <summary>Closes the open document.</summary>
@@ -71,12 +68,133 @@ namespace ValbeLix.VpeInteractive
         public TVPETemplate LoadTemplate(string FileName)
         {
             ValidateDocIsOpen();
-            nint hTemplate = VPEDLL.VpeLoadTemplate(hDocument, FileName);
-            if (hTemplate == 0)
+            return new TVPETemplate(NotZero(VPEDLL.VpeLoadTemplate(hDocument, FileName)));
+        }
+
+        /// <summary>Creates a stream in memory, growing by ChunkSize bytes at a time.</summary>
+        public TVPEStream CreateMemoryStream(int ChunkSize)
+        {
+            ValidateDocIsOpen();
+            return new TVPEStream(NotZero(VPEDLL.VpeCreateMemoryStream(hDocument, ChunkSize)));
+        }
+
+        /// <summary>Creates the data of a chart, with room for the given columns (series) and rows.</summary>
+        public TVPEChartData ChartDataCreate(int Columns, int Rows)
+        {
+            ValidateDocIsOpen();
+            return new TVPEChartData(NotZero(VPEDLL.VpeChartDataCreate(hDocument, Columns, Rows)));
+        }
+
+        /// <summary>Inserts a polyline of up to Size points; its points are added to it.</summary>
+        public TVPEPolyLine PolyLine(int Size)
+        {
+            ValidateDocIsOpen();
+            return new TVPEPolyLine(hDocument, NotZero(VPEDLL.VpePolyLine(hDocument, Size)));
+        }
+
+        /// <summary>Inserts a polygon of up to Size points; its points are added to it.</summary>
+        public TVPEPolygon Polygon(int Size)
+        {
+            ValidateDocIsOpen();
+            return new TVPEPolygon(hDocument, NotZero(VPEDLL.VpePolygon(hDocument, Size)));
+        }
+
+        /// <summary>Creates a block of text that can be measured before it is placed.</summary>
+        public TVPETextBlock CreateTextBlock(string Text)
+        {
+            ValidateDocIsOpen();
+            return new TVPETextBlock(NotZero(VPEDLL.VpeCreateTextBlock(hDocument, ConvertCodepage(Text))));
+        }
+
+        /// <summary>Adds a bookmark under Parent, or at the top level when Parent is null.</summary>
+        public TVPEBookmark AddBookmark(TVPEBookmark Parent, string Title)
+        {
+            ValidateDocIsOpen();
+            IntPtr hParent = Parent == null ? IntPtr.Zero : Parent.ObjectHandle;
+            return new TVPEBookmark(NotZero(VPEDLL.VpeAddBookmark(hDocument, hParent, ConvertCodepage(Title))));
+        }
+
+        /// <summary>A zero handle from the engine means the call failed.</summary>
+        private static nint NotZero(nint handle)
+        {
+            if (handle == 0)
             {
                 throw new InvalidOperationException(ErrorMessages.APIFailed);
             }
-            return new TVPETemplate(hTemplate);
+            return handle;
+        }
+
+        /// <summary>
+        /// Raises the event of each message the engine sends (registered in the constructor). The
+        /// message's wParam carries a number (a print stage, a page, an ObjectID) and its lParam a
+        /// handle (a control or a field); where the event can cancel, the message's result answers 1
+        /// for cancelled, else 0. Every other message is passed on.
+        /// </summary>
+        protected override void WndProc(ref Message m)
+        {
+            int msg = m.Msg;
+            if (msg == nVpeDestroyWindow)
+            {
+                hDocument = 0;
+                AfterDestroyWindow?.Invoke(this, EventArgs.Empty);
+            }
+            else if (msg == nVpeCanClose)
+                m.Result = Answer(Closing, new CancelEventArgs());
+            else if (msg == nVpeCloseWindow)
+                AfterCloseWindow?.Invoke(this, EventArgs.Empty);
+            else if (msg == nVpeHelp)
+                HelpRequested?.Invoke(this, new HelpEventArgs(MousePosition));
+            else if (msg == nVpeBeforeOpenFile)
+                m.Result = Answer(BeforeOpenFile, new CancelEventArgs());
+            else if (msg == nVpeAfterOpenFile)
+                AfterOpenFile?.Invoke(this, EventArgs.Empty);
+            else if (msg == nVpeBeforeSaveFile)
+                m.Result = Answer(BeforeSaveFile, new CancelEventArgs());
+            else if (msg == nVpeAfterSaveFile)
+                AfterSaveFile?.Invoke(this, EventArgs.Empty);
+            else if (msg == nVpeAutoPageBreak)
+                AfterAutoPageBreak?.Invoke(this, EventArgs.Empty);
+            else if (msg == nVpePrint)
+            {
+                RequestPrintEventArgs e = new RequestPrintEventArgs((int)m.WParam);
+                RequestPrint?.Invoke(this, e);
+                m.Result = (IntPtr)(e.Cancel ? 1 : 0);
+            }
+            else if (msg == nVpePrintNewPage)
+                BeforePrintNewPage?.Invoke(this, new PrintEventArgs((int)m.WParam));
+            else if (msg == nVpePrintDevData)
+                PrintDevData?.Invoke(this, new PrintEventArgs((int)m.WParam));
+            else if (msg == nVpeBeforeMail)
+                m.Result = Answer(BeforeMail, new CancelEventArgs());
+            else if (msg == nVpeAfterMail)
+                AfterMail?.Invoke(this, EventArgs.Empty);
+            else if (msg == nVpeObjectClicked)
+                ObjectClicked?.Invoke(this, new ObjectClickedEventArgs((int)m.WParam));
+            else if (msg == nVpeUDOPaint)
+                UDOPaint?.Invoke(this, EventArgs.Empty);
+            else if (msg == nVpeCtrlAfterEnter)
+                AfterControlEnter?.Invoke(this, new VPEObjectEventArgs(new TVPEObject(m.LParam)));
+            else if (msg == nVpeCtrlCanExit)
+            {
+                ControlExitEventArgs e = new ControlExitEventArgs(new TVPEObject(m.LParam));
+                RequestControlExit?.Invoke(this, e);
+                m.Result = (IntPtr)(e.Cancel ? 1 : 0);
+            }
+            else if (msg == nVpeCtrlAfterExit)
+                AfterControlExit?.Invoke(this, new VPEObjectEventArgs(new TVPEObject(m.LParam)));
+            else if (msg == nVpeCtrlAfterChange)
+                AfterControlChange?.Invoke(this, new VPEObjectEventArgs(new TVPEObject(m.LParam)));
+            else if (msg == nVpeFieldAfterChange)
+                AfterFieldChange?.Invoke(this, new VPEFieldEventArgs(m.LParam));
+            else
+                base.WndProc(ref m);
+        }
+
+        /// <summary>Raises a cancelable event; the answer to the engine is 1 when it was cancelled.</summary>
+        private IntPtr Answer(CancelEventHandler handler, CancelEventArgs e)
+        {
+            handler?.Invoke(this, e);
+            return (IntPtr)(e.Cancel ? 1 : 0);
         }
     }
 }

@@ -1,10 +1,12 @@
 /* Stand-in for the native print engine vpei3273.dll (a renderer, not to be had here): the calls that
- * VpeControl makes, exported under the ordinals it binds to ("#55" ...), keeping plain state for each
- * document: settings read back as set, objects in creation order, focus, modified and interaction
- * flags. It draws nothing. It also serves the Win32 calls of the control that Mono maps to this
+ * VpeControl and its helper classes make, exported under the ordinals they bind to ("#55" ...),
+ * keeping plain state for each document: settings read back as set, objects in creation order, focus,
+ * modified and interaction flags, streams as memory buffers, chart data, points and bookmarks stored,
+ * text blocks measured by lines. It draws nothing. It also serves the Win32 calls of the control that Mono maps to this
  * library (RegisterWindowMessage, WideCharToMultiByte, TranslateCharsetInfo). */
 #include <errno.h>
 #include <iconv.h>
+#include <math.h>
 #include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
@@ -13,7 +15,7 @@
 /* Exports a function under an ordinal's name as well as its own. */
 #define ORDINAL(number, function) __asm__(".globl \"#" #number "\"\n.set \"#" #number "\", " #function);
 
-enum kind { CHECKBOX, RADIO_GROUP, RADIO_BUTTON, FORM_FIELD };
+enum kind { CHECKBOX, RADIO_GROUP, RADIO_BUTTON, FORM_FIELD, POLYLINE, POLYGON };
 
 typedef struct object {
     struct document *doc;
@@ -22,6 +24,8 @@ typedef struct object {
     int value;
     struct object *group;
     char *text;
+    int size, count; /* points of a polyline or polygon */
+    double *points;
     struct object *next;
 } object;
 
@@ -30,8 +34,14 @@ typedef struct template {
     struct template *next;
 } template;
 
+typedef struct bookmark {
+    struct bookmark *parent, *next;
+    char *title;
+} bookmark;
+
 typedef struct document {
     intptr_t parent;
+    bookmark *bookmarks;
     char *title;
     object *first, *focus, *clicked;
     template *templates, *margins_template, *settings_template;
@@ -69,8 +79,15 @@ int VpeCloseDoc(document *doc)
     while (doc->first) {
         object *next = doc->first->next;
         free(doc->first->text);
+        free(doc->first->points);
         free(doc->first);
         doc->first = next;
+    }
+    while (doc->bookmarks) {
+        bookmark *next = doc->bookmarks->next;
+        free(doc->bookmarks->title);
+        free(doc->bookmarks);
+        doc->bookmarks = next;
     }
     while (doc->templates) {
         template *next = doc->templates->next;
@@ -257,9 +274,343 @@ void VpeDeleteObject(document *doc, object *obj)
     if (doc->clicked == obj)
         doc->clicked = NULL;
     free(obj->text);
+    free(obj->points);
     free(obj);
 }
 ORDINAL(2034, VpeDeleteObject)
+
+/* ---- Polylines and polygons: objects holding up to size points ---- */
+
+static object *add_points(document *doc, enum kind kind, int size)
+{
+    object *obj = add_object(doc, kind, 0, 0, 0, 0);
+    obj->size = size > 0 ? size : 0;
+    obj->points = calloc((size_t)obj->size * 2 + 1, sizeof(double));
+    return obj;
+}
+
+static void add_point(object *obj, double x, double y)
+{
+    if (obj->count == obj->size)
+        return;
+    obj->points[2 * obj->count] = x;
+    obj->points[2 * obj->count++ + 1] = y;
+}
+
+object *VpePolyLine(document *doc, int size) { return add_points(doc, POLYLINE, size); }
+ORDINAL(84, VpePolyLine)
+
+void VpeAddPolyPoint(document *doc, object *polyline, double x, double y) { (void)doc; add_point(polyline, x, y); }
+ORDINAL(85, VpeAddPolyPoint)
+
+object *VpePolygon(document *doc, int size) { return add_points(doc, POLYGON, size); }
+ORDINAL(86, VpePolygon)
+
+void VpeAddPolygonPoint(document *doc, object *polygon, double x, double y) { (void)doc; add_point(polygon, x, y); }
+ORDINAL(87, VpeAddPolygonPoint)
+
+/* ---- Bookmarks ---- */
+
+bookmark *VpeAddBookmark(document *doc, bookmark *parent, const char *title)
+{
+    bookmark *mark = calloc(1, sizeof(bookmark));
+    mark->parent = parent;
+    mark->title = copy(title);
+    mark->next = doc->bookmarks;
+    doc->bookmarks = mark;
+    return mark;
+}
+ORDINAL(234, VpeAddBookmark)
+
+/* ---- Memory streams ---- */
+
+typedef struct stream {
+    unsigned char *data;
+    int size, capacity, chunk, position, state;
+} stream;
+
+stream *VpeCreateMemoryStream(document *doc, int chunk_size)
+{
+    stream *s = calloc(1, sizeof(stream));
+    (void)doc;
+    s->chunk = chunk_size > 0 ? chunk_size : 4096;
+    s->state = 1;
+    return s;
+}
+ORDINAL(1146, VpeCreateMemoryStream)
+
+int VpeStreamRead(stream *s, unsigned char *buffer, int size)
+{
+    int count = size < s->size - s->position ? size : s->size - s->position;
+    if (count < 0)
+        count = 0;
+    memcpy(buffer, s->data + s->position, (size_t)count);
+    s->position += count;
+    return count;
+}
+ORDINAL(1147, VpeStreamRead)
+
+int VpeStreamWrite(stream *s, const unsigned char *buffer, int size)
+{
+    if (size < 0)
+        return 0;
+    if (s->position + size > s->capacity) {
+        int capacity = (s->position + size + s->chunk - 1) / s->chunk * s->chunk;
+        unsigned char *data = realloc(s->data, (size_t)capacity);
+        if (!data)
+            return s->state = 0;
+        s->data = data;
+        s->capacity = capacity;
+    }
+    memcpy(s->data + s->position, buffer, (size_t)size);
+    s->position += size;
+    if (s->position > s->size)
+        s->size = s->position;
+    return size;
+}
+ORDINAL(1148, VpeStreamWrite)
+
+int VpeGetStreamSize(stream *s) { return s->size; }
+ORDINAL(1149, VpeGetStreamSize)
+
+int VpeStreamIsEof(stream *s) { return s->position >= s->size; }
+ORDINAL(1150, VpeStreamIsEof)
+
+/* 1 while the stream is good; a seek outside it fails and leaves the position as it was. */
+int VpeGetStreamState(stream *s) { return s->state; }
+ORDINAL(1151, VpeGetStreamState)
+
+int VpeGetStreamPosition(stream *s) { return s->position; }
+ORDINAL(1152, VpeGetStreamPosition)
+
+static void seek(stream *s, long position)
+{
+    s->state = position >= 0 && position <= s->size;
+    if (s->state)
+        s->position = (int)position;
+}
+
+void VpeStreamSeek(stream *s, int position) { seek(s, position); }
+ORDINAL(1153, VpeStreamSeek)
+
+void VpeStreamSeekEnd(stream *s, int position) { seek(s, (long)s->size + position); }
+ORDINAL(1154, VpeStreamSeekEnd)
+
+void VpeStreamSeekRel(stream *s, int offset) { seek(s, (long)s->position + offset); }
+ORDINAL(1155, VpeStreamSeekRel)
+
+void VpeCloseStream(stream *s)
+{
+    free(s->data);
+    free(s);
+}
+ORDINAL(1156, VpeCloseStream)
+
+/* ---- Chart data: the values of each column (series), its labels, titles and styles ---- */
+
+typedef struct strings {
+    char **items;
+    int count;
+} strings;
+
+static void append(strings *list, const char *text)
+{
+    list->items = realloc(list->items, (size_t)(list->count + 1) * sizeof(char *));
+    list->items[list->count++] = copy(text);
+}
+
+typedef struct column {
+    double *values; /* a gap is NAN */
+    int count, color, line_style, hatch_style, point_type;
+} column;
+
+typedef struct chart {
+    column *columns;
+    int column_count, rows;
+    strings legends, x_labels, y_labels;
+    char *x_axis_title, *y_axis_title;
+    double minimum, maximum;
+} chart;
+
+void VpeChartDataAddColumn(document *doc, chart *data)
+{
+    (void)doc;
+    data->columns = realloc(data->columns, (size_t)(data->column_count + 1) * sizeof(column));
+    memset(&data->columns[data->column_count++], 0, sizeof(column));
+}
+ORDINAL(1031, VpeChartDataAddColumn)
+
+chart *VpeChartDataCreate(document *doc, int columns, int rows)
+{
+    chart *data = calloc(1, sizeof(chart));
+    data->rows = rows;
+    while (data->column_count < columns)
+        VpeChartDataAddColumn(doc, data);
+    return data;
+}
+ORDINAL(1029, VpeChartDataCreate)
+
+void VpeChartDataAddRow(document *doc, chart *data) { (void)doc; data->rows++; }
+ORDINAL(1030, VpeChartDataAddRow)
+
+static column *column_of(chart *data, int number)
+{
+    return number >= 0 && number < data->column_count ? &data->columns[number] : NULL;
+}
+
+void VpeChartDataAddValue(document *doc, chart *data, int number, double value)
+{
+    column *c = column_of(data, number);
+    (void)doc;
+    if (!c)
+        return;
+    c->values = realloc(c->values, (size_t)(c->count + 1) * sizeof(double));
+    c->values[c->count++] = value;
+}
+ORDINAL(1032, VpeChartDataAddValue)
+
+void VpeChartDataAddGap(document *doc, chart *data, int number) { VpeChartDataAddValue(doc, data, number, NAN); }
+ORDINAL(1033, VpeChartDataAddGap)
+
+void VpeChartDataAddLegend(document *doc, chart *data, const char *legend) { (void)doc; append(&data->legends, legend); }
+ORDINAL(1034, VpeChartDataAddLegend)
+
+void VpeChartDataAddXLabel(document *doc, chart *data, const char *label) { (void)doc; append(&data->x_labels, label); }
+ORDINAL(1035, VpeChartDataAddXLabel)
+
+void VpeChartDataAddYLabel(document *doc, chart *data, const char *label) { (void)doc; append(&data->y_labels, label); }
+ORDINAL(1036, VpeChartDataAddYLabel)
+
+void VpeChartDataSetXAxisTitle(document *doc, chart *data, const char *title)
+{
+    (void)doc;
+    free(data->x_axis_title);
+    data->x_axis_title = copy(title);
+}
+ORDINAL(1037, VpeChartDataSetXAxisTitle)
+
+void VpeChartDataSetYAxisTitle(document *doc, chart *data, const char *title)
+{
+    (void)doc;
+    free(data->y_axis_title);
+    data->y_axis_title = copy(title);
+}
+ORDINAL(1038, VpeChartDataSetYAxisTitle)
+
+#define COLUMN_STYLE(function, ordinal, field) \
+    void function(document *doc, chart *data, int number, int value) \
+    { \
+        column *c = column_of(data, number); \
+        (void)doc; \
+        if (c) \
+            c->field = value; \
+    } \
+    ORDINAL(ordinal, function)
+
+COLUMN_STYLE(VpeChartDataSetColor, 1039, color)
+COLUMN_STYLE(VpeChartDataSetLineStyle, 1040, line_style)
+COLUMN_STYLE(VpeChartDataSetHatchStyle, 1041, hatch_style)
+COLUMN_STYLE(VpeChartDataSetPointType, 1042, point_type)
+
+void VpeChartDataSetMaximum(document *doc, chart *data, double maximum) { (void)doc; data->maximum = maximum; }
+ORDINAL(1043, VpeChartDataSetMaximum)
+
+void VpeChartDataSetMinimum(document *doc, chart *data, double minimum) { (void)doc; data->minimum = minimum; }
+ORDINAL(1044, VpeChartDataSetMinimum)
+
+/* ---- Text blocks, measured plainly: each character CHAR_WIDTH wide, each line LINE_HEIGHT high,
+ * lines broken at line ends and wherever the block's width is full ---- */
+
+#define CHAR_WIDTH 0.2
+#define LINE_HEIGHT 0.5
+
+typedef struct text_block {
+    char *text;
+    double width;
+} text_block;
+
+/* Counts the characters (not bytes) of each line of the text, calling back for each. */
+static void for_each_line(const char *text, void (*line)(int characters, void *state), void *state)
+{
+    int characters = 0;
+    for (; *text; text++)
+        if (*text == '\n') {
+            line(characters, state);
+            characters = 0;
+        } else if ((*text & 0xC0) != 0x80)
+            characters++;
+    line(characters, state);
+}
+
+static void widest(int characters, void *state)
+{
+    double *width = state;
+    if (characters * CHAR_WIDTH > *width)
+        *width = characters * CHAR_WIDTH;
+}
+
+typedef struct { double width; int lines; } wrap;
+
+static void count_lines(int characters, void *state)
+{
+    wrap *w = state;
+    int per_line = (int)(w->width / CHAR_WIDTH + 1e-9);
+    w->lines += per_line < 1 || characters <= per_line ? 1 : (characters + per_line - 1) / per_line;
+}
+
+text_block *VpeCreateTextBlock(document *doc, const char *text)
+{
+    text_block *block = calloc(1, sizeof(text_block));
+    (void)doc;
+    block->text = strdup(text ? text : "");
+    for_each_line(block->text, widest, &block->width);
+    return block;
+}
+ORDINAL(262, VpeCreateTextBlock)
+
+int VpeTextBlockHasText(text_block *block) { return block->text[0] != 0; }
+ORDINAL(263, VpeTextBlockHasText)
+
+double VpeTextBlockGetWidth(text_block *block) { return block->width; }
+ORDINAL(264, VpeTextBlockGetWidth)
+
+void VpeTextBlockSetWidth(text_block *block, double width) { block->width = width; }
+ORDINAL(265, VpeTextBlockSetWidth)
+
+int VpeTextBlockGetLineCount(text_block *block)
+{
+    wrap w = {block->width, 0};
+    if (!block->text[0])
+        return 0;
+    for_each_line(block->text, count_lines, &w);
+    return w.lines;
+}
+ORDINAL(267, VpeTextBlockGetLineCount)
+
+double VpeTextBlockGetHeight(text_block *block) { return VpeTextBlockGetLineCount(block) * LINE_HEIGHT; }
+ORDINAL(266, VpeTextBlockGetHeight)
+
+/* The height of the lines first to first + count - 1 that the block has. */
+double VpeTextBlockGetRangeHeight(text_block *block, int first, int count)
+{
+    int lines = VpeTextBlockGetLineCount(block), last = first + count;
+    if (first < 0)
+        first = 0;
+    if (last > lines)
+        last = lines;
+    return last > first ? (last - first) * LINE_HEIGHT : 0;
+}
+ORDINAL(268, VpeTextBlockGetRangeHeight)
+
+void VpeTextBlockReset(text_block *block) { block->text[0] = 0; }
+ORDINAL(269, VpeTextBlockReset)
+
+void VpeTextBlockRelease(text_block *block)
+{
+    free(block->text);
+    free(block);
+}
+ORDINAL(270, VpeTextBlockRelease)
 
 /* ---- Templates ---- */
 
