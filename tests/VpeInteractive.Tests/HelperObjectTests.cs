@@ -1,5 +1,4 @@
 using System;
-using System.ComponentModel;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -9,25 +8,10 @@ using ValbeLix.VpeInteractive;
 using Xunit;
 
 /// <summary>
-/// The control's events and the helper objects it creates for an open document, over the engine's
-/// stand-in.
+/// The control's events and the helper objects it creates for an open document.
 /// </summary>
-public class HelperObjectTests : IDisposable
+public class HelperObjectTests : OpenDocument
 {
-    readonly VpeControl _Vpe = new VpeControl();
-
-    public HelperObjectTests()
-    {
-        _Vpe.OpenDoc();
-    }
-
-    public void Dispose()
-    {
-        if (_Vpe.IsOpen())
-            _Vpe.CloseDoc();
-        _Vpe.Dispose();
-    }
-
     /// <summary>The engine registers its messages by name, as the control does.</summary>
     [DllImport("libvpei3273.so")]
     static extern int RegisterWindowMessage(string name);

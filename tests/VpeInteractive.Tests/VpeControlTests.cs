@@ -9,14 +9,14 @@ using Xunit;
 [assembly: CollectionBehavior(DisableTestParallelization = true)]
 
 /// <summary>
-/// Drives VpeControl as a program does, over the engine's stand-in, each test with a new control
-/// whose document is open.
+/// A new VpeControl, as a program puts it on a form, whose document is open for each test; the engine
+/// is its stand-in.
 /// </summary>
-public class VpeControlTests : IDisposable
+public abstract class OpenDocument : IDisposable
 {
-    readonly VpeControl _Vpe = new VpeControl();
+    protected readonly VpeControl _Vpe = new VpeControl();
 
-    public VpeControlTests()
+    protected OpenDocument()
     {
         _Vpe.OpenDoc();
     }
@@ -27,7 +27,10 @@ public class VpeControlTests : IDisposable
             _Vpe.CloseDoc();
         _Vpe.Dispose();
     }
+}
 
+public class VpeControlTests : OpenDocument
+{
     [Fact]
     public void ADocumentOpensOnceAndCloses()
     {
