@@ -73,10 +73,11 @@ static class Program
         series.SetColor(0, Color.Blue);
         series.SetLineStyle(0, PenStyle.Dash);
 
-        TVPEPolyLine line = vpe.PolyLine(3);
-        line.AddPoint(1, 6);
-        line.AddPoint(3, 5);
-        line.AddPoint(5, 6.5);
+        PointF[] points = { new PointF(1, 6), new PointF(3, 5), new PointF(5, 6.5f) };
+        TVPEPolyLine line = vpe.PolyLine(points.Length);
+        foreach (PointF point in points)
+            line.AddPoint(point.X, point.Y);
+        Console.WriteLine("Polyline: {0} points {1}", points.Length, string.Join(" ", points.Select(p => "(" + p.X + ", " + p.Y + ")")));
         TVPETextBlock block = vpe.CreateTextBlock("Temp 77\nRH 50\nABP 29.92");
         Console.WriteLine("Text block: {0} lines, {1} wide, {2} high", block.LineCount, block.Width, block.Height);
         block.Width = 1;
