@@ -139,33 +139,29 @@ namespace ValbeLix.VpeInteractive
                 AfterDestroyWindow?.Invoke(this, EventArgs.Empty);
             }
             else if (msg == nVpeCanClose)
-                m.Result = Answer(Closing, new CancelEventArgs());
+                m.Result = Answer(new CancelEventArgs(), e => Closing?.Invoke(this, e));
             else if (msg == nVpeCloseWindow)
                 AfterCloseWindow?.Invoke(this, EventArgs.Empty);
             else if (msg == nVpeHelp)
                 HelpRequested?.Invoke(this, new HelpEventArgs(MousePosition));
             else if (msg == nVpeBeforeOpenFile)
-                m.Result = Answer(BeforeOpenFile, new CancelEventArgs());
+                m.Result = Answer(new CancelEventArgs(), e => BeforeOpenFile?.Invoke(this, e));
             else if (msg == nVpeAfterOpenFile)
                 AfterOpenFile?.Invoke(this, EventArgs.Empty);
             else if (msg == nVpeBeforeSaveFile)
-                m.Result = Answer(BeforeSaveFile, new CancelEventArgs());
+                m.Result = Answer(new CancelEventArgs(), e => BeforeSaveFile?.Invoke(this, e));
             else if (msg == nVpeAfterSaveFile)
                 AfterSaveFile?.Invoke(this, EventArgs.Empty);
             else if (msg == nVpeAutoPageBreak)
                 AfterAutoPageBreak?.Invoke(this, EventArgs.Empty);
             else if (msg == nVpePrint)
-            {
-                RequestPrintEventArgs e = new RequestPrintEventArgs((int)m.WParam);
-                RequestPrint?.Invoke(this, e);
-                m.Result = (IntPtr)(e.Cancel ? 1 : 0);
-            }
+                m.Result = Answer(new RequestPrintEventArgs((int)m.WParam), e => RequestPrint?.Invoke(this, e));
             else if (msg == nVpePrintNewPage)
                 BeforePrintNewPage?.Invoke(this, new PrintEventArgs((int)m.WParam));
             else if (msg == nVpePrintDevData)
                 PrintDevData?.Invoke(this, new PrintEventArgs((int)m.WParam));
             else if (msg == nVpeBeforeMail)
-                m.Result = Answer(BeforeMail, new CancelEventArgs());
+                m.Result = Answer(new CancelEventArgs(), e => BeforeMail?.Invoke(this, e));
             else if (msg == nVpeAfterMail)
                 AfterMail?.Invoke(this, EventArgs.Empty);
             else if (msg == nVpeObjectClicked)
@@ -175,11 +171,7 @@ namespace ValbeLix.VpeInteractive
             else if (msg == nVpeCtrlAfterEnter)
                 AfterControlEnter?.Invoke(this, new VPEObjectEventArgs(new TVPEObject(m.LParam)));
             else if (msg == nVpeCtrlCanExit)
-            {
-                ControlExitEventArgs e = new ControlExitEventArgs(new TVPEObject(m.LParam));
-                RequestControlExit?.Invoke(this, e);
-                m.Result = (IntPtr)(e.Cancel ? 1 : 0);
-            }
+                m.Result = Answer(new ControlExitEventArgs(new TVPEObject(m.LParam)), e => RequestControlExit?.Invoke(this, e));
             else if (msg == nVpeCtrlAfterExit)
                 AfterControlExit?.Invoke(this, new VPEObjectEventArgs(new TVPEObject(m.LParam)));
             else if (msg == nVpeCtrlAfterChange)
@@ -191,9 +183,9 @@ namespace ValbeLix.VpeInteractive
         }
 
         /// <summary>Raises a cancelable event; the answer to the engine is 1 when it was cancelled.</summary>
-        private IntPtr Answer(CancelEventHandler handler, CancelEventArgs e)
+        private static IntPtr Answer<T>(T e, Action<T> raise) where T : CancelEventArgs
         {
-            handler?.Invoke(this, e);
+            raise(e);
             return (IntPtr)(e.Cancel ? 1 : 0);
         }
     }
