@@ -1,3 +1,6 @@
+Imports System.Configuration
+Imports System.Net
+Imports System.Net.Sockets
 Imports Microsoft.Win32
 
 Public Class GaugeTests
@@ -35,6 +38,37 @@ Public Class GaugeTests
             Assert.False(station.Menu("mnuConnect").Enabled)
             Assert.True(station.Listener.Pending())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheRegistryKeyTheDefaultServerIsSavedOnExitAndUsedAgain()
+        Dim server As New TcpListener(IPAddress.Loopback, 5555)
+        server.Start()
+        Try
+            For Each start As Integer In {1, 2}
+                Using station As New Station(GetType(Temp.Temperature))
+                    Registry.CurrentUser.DeleteSubKeyTree(Station.RegistryPath)
+                    If start = 1 Then
+                        ' Reading loads the saved settings; a setting with no saved text holds its default, as
+                        ' before the first save.
+                        For Each name As String In {"RemoteHost", "RemotePort"}
+                            Dim saved As Object = station.Settings(name)
+                            station.Settings.PropertyValues(name).SerializedValue = Nothing
+                        Next
+                    End If
+                    station.Open()
+                    Assert.True(server.Pending(), $"Start {start} did not connect to localhost:5555.")
+                    server.AcceptTcpClient().Close()
+
+                    station.Menu("mnuExit").PerformClick()
+                    station.Settings.Reload()
+                    Assert.Equal("localhost", station.Settings("RemoteHost"))
+                    Assert.Equal(5555, station.Settings("RemotePort"))
+                End Using
+            Next
+        Finally
+            server.Stop()
+        End Try
     End Sub
 
     Public Shared ReadOnly Property Shown As New TheoryData(Of Type, Double, String) From {

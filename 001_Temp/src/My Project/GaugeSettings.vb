@@ -55,6 +55,12 @@ Namespace My
                 Me("RemotePort") = value
             End Set
         End Property
+
+        ' Mono saves a setting still at its default as empty, so the server's address is assigned before each save.
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            RemoteHost = RemoteHost
+            RemotePort = RemotePort
+        End Sub
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleName()>
