@@ -7,6 +7,9 @@ Partial Class Temperature
   Protected Overrides Sub Dispose(ByVal disposing As Boolean)
     Try
       If disposing AndAlso components IsNot Nothing Then
+        ' Mono's ContextMenuStrip leaves its text boxes to finalizers, which crash once drawing is gone.
+        txtMin.Dispose()
+        txtMax.Dispose()
         components.Dispose()
       End If
     Finally

@@ -146,6 +146,17 @@ Public Class GaugeTests
         End Using
     End Sub
 
+    <Theory, InlineData(GetType(Temp.Temperature)), InlineData(GetType(CorrectionFactor.CorrectionFactor))>
+    Public Sub DisposingTheGaugeDisposesItsMinMaxBoxes(form As Type)
+        Using station As New Station(form)
+            station.Open()
+            Dim boxes() As ToolStripItem = {station.Menu("txtMin"), station.Menu("txtMax")}
+
+            station.Form.Dispose()
+            Assert.All(boxes, Sub(box) Assert.True(box.IsDisposed, box.Name))
+        End Using
+    End Sub
+
     <Theory, MemberData(NameOf(Forms))>
     Public Sub DraggingTheGaugeMovesTheWindowAndDoubleClickTogglesTheBorder(form As Type)
         Using station As New Station(form)
