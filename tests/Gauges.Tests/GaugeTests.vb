@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Net
 Imports System.Net.Sockets
 Imports Microsoft.Win32
