@@ -401,166 +401,182 @@ namespace LandaLia
         #region Subject Objects
 
         /// <summary>
-        /// Each subscriber adds a handler to the static event and gets back an empty disposable, so
-        /// the handler is never removed; it keeps calling the observer after Excel drops the topic
-        /// and holds it in memory.
+        /// Each subscriber adds a handler to the static event and gets back a disposable that
+        /// removes it, so the handler goes when Excel drops the topic.
         /// </summary>
         static Func<IObserver<string>, IDisposable> Status_Observable = (IObserver<string> observer) =>
         {
-            OnStatus += (StringEventArgs s) =>
+            Status_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnStatus += handler;
+            return Disposable.Create(() => OnStatus -= handler);
         };
 
 
         /// <summary>
         /// Same pattern as the status observable; one handler is added per Excel topic
-        /// subscription, never removed.
+        /// subscription and removed with it.
         /// </summary>
         static Func<IObserver<string>, IDisposable> ABP_Observable = (IObserver<string> observer) =>
         {
-            OnABP += (StringEventArgs s) =>
+            ABP_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnABP += handler;
+            return Disposable.Create(() => OnABP -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> TEMP_Observable = (IObserver<string> observer) =>
         {
-            OnTEMP += (StringEventArgs s) =>
+            TEMP_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnTEMP += handler;
+            return Disposable.Create(() => OnTEMP -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> RH_Observable = (IObserver<string> observer) =>
         {
-            OnRH += (StringEventArgs s) =>
+            RH_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnRH += handler;
+            return Disposable.Create(() => OnRH -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> AA_Observable = (IObserver<string> observer) =>
         {
-            OnAA += (StringEventArgs s) =>
+            AA_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnAA += handler;
+            return Disposable.Create(() => OnAA -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> AH_Observable = (IObserver<string> observer) =>
         {
-            OnAH += (StringEventArgs s) =>
+            AH_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnAH += handler;
+            return Disposable.Create(() => OnAH -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> GR_Observable = (IObserver<string> observer) =>
         {
-            OnGR += (StringEventArgs s) =>
+            GR_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnGR += handler;
+            return Disposable.Create(() => OnGR -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> VP_Observable = (IObserver<string> observer) =>
         {
-            OnVP += (StringEventArgs s) =>
+            VP_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnVP += handler;
+            return Disposable.Create(() => OnVP -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> DP_Observable = (IObserver<string> observer) =>
         {
-            OnDP += (StringEventArgs s) =>
+            DP_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnDP += handler;
+            return Disposable.Create(() => OnDP -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> ADR_Observable = (IObserver<string> observer) =>
         {
-            OnADR += (StringEventArgs s) =>
+            ADR_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnADR += handler;
+            return Disposable.Create(() => OnADR -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> DA_Observable = (IObserver<string> observer) =>
         {
-            OnDA += (StringEventArgs s) =>
+            DA_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnDA += handler;
+            return Disposable.Create(() => OnDA -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> PA_Observable = (IObserver<string> observer) =>
         {
-            OnPA += (StringEventArgs s) =>
+            PA_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnPA += handler;
+            return Disposable.Create(() => OnPA -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> WD_Observable = (IObserver<string> observer) =>
         {
-            OnWD += (StringEventArgs s) =>
+            WD_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnWD += handler;
+            return Disposable.Create(() => OnWD -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> WS_Observable = (IObserver<string> observer) =>
         {
-            OnWS += (StringEventArgs s) =>
+            WS_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnWS += handler;
+            return Disposable.Create(() => OnWS -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> WG_Observable = (IObserver<string> observer) =>
         {
-            OnWG += (StringEventArgs s) =>
+            WG_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnWG += handler;
+            return Disposable.Create(() => OnWG -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> AL_Observable = (IObserver<string> observer) =>
         {
-            OnAL += (StringEventArgs s) =>
+            AL_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnAL += handler;
+            return Disposable.Create(() => OnAL -= handler);
         };
 
         static Func<IObserver<string>, IDisposable> CF_Observable = (IObserver<string> observer) =>
         {
-            OnCF += (StringEventArgs s) =>
+            CF_Handler handler = (StringEventArgs s) =>
             {
                 observer.OnNext(s.Value);
             };
-            return Disposable.Empty;
+            OnCF += handler;
+            return Disposable.Create(() => OnCF -= handler);
         };
         #endregion
 

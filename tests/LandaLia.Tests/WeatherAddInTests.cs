@@ -3,6 +3,8 @@ using System.Collections.Generic;
 using System.Globalization;
 using System.Net;
 using System.Net.Sockets;
+using System.Reactive.Linq;
+using System.Reflection;
 using System.Text;
 using System.Threading;
 using AltaCom;
@@ -152,5 +154,19 @@ public class WeatherAddInTests : IDisposable
         Send(link, "ABP=30 Temp=70 RH=40 WD=270");
         WaitFor(() => "270".Equals(WeatherAddIn.GetWD()));
         Assert.Equal(new[] { "90", "270" }, directions);
+    }
+
+    [Fact]
+    public void ALiveCellsHandlerGoesWithTheTopicExcelDrops()
+    {
+        BindingFlags hidden = BindingFlags.NonPublic | BindingFlags.Static;
+        var source = (Func<IObserver<string>, IDisposable>)typeof(WeatherAddIn).GetField("WD_Observable", hidden).GetValue(null);
+        Func<int> handlers = () => ((Delegate)typeof(WeatherAddIn).GetField("OnWD", hidden).GetValue(null))?.GetInvocationList().Length ?? 0;
+        int before = handlers();
+
+        IDisposable topic = Observable.Create(source).Subscribe(value => { });
+        Assert.Equal(before + 1, handlers());
+        topic.Dispose();
+        Assert.Equal(before, handlers());
     }
 }
