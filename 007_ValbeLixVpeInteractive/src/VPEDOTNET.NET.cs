@@ -895,13 +895,13 @@ namespace ValbeLix.VpeInteractive
             {
                 return null;
             }
-            // The buffer holds one char per UTF-16 unit plus a terminator. A character that needs
-            // more than one byte in the target code page can exceed this size, in which case the
-            // converted text may come back cut short.
-            StringBuilder lpMultiByteStr = new StringBuilder(Text.Length + 1);
+            // A first call with no buffer gives the size the text takes in the target code page,
+            // terminator included, so a character that needs more than one byte still fits.
+            int nSize = WideCharToMultiByte(Codepage, 0, Text, -1, null, 0, IntPtr.Zero, IntPtr.Zero);
+            StringBuilder lpMultiByteStr = new StringBuilder(nSize);
             // A length of -1 makes the conversion run up to and including the terminating null, so
             // the output is null-terminated within the given size.
-            WideCharToMultiByte(Codepage, 0, Text, -1, lpMultiByteStr, Text.Length + 1, IntPtr.Zero, IntPtr.Zero);
+            WideCharToMultiByte(Codepage, 0, Text, -1, lpMultiByteStr, nSize, IntPtr.Zero, IntPtr.Zero);
             return lpMultiByteStr.ToString();
         }
 

@@ -666,7 +666,7 @@ int WideCharToMultiByte(unsigned int code_page, unsigned int flags, const uint16
                         char *out, int out_size, const char *default_char, int *used_default_char)
 {
     char to[32], scratch[4096];
-    size_t in_left, out_left;
+    size_t in_left, out_left, counted = 0;
     char *in = (char *)wide, *next = out_size ? out : scratch;
     iconv_t cd;
     (void)flags, (void)default_char, (void)used_default_char;
@@ -680,13 +680,17 @@ int WideCharToMultiByte(unsigned int code_page, unsigned int flags, const uint16
     in_left = (size_t)wide_length * 2;
     out_left = out_size ? (size_t)out_size : sizeof scratch;
     while (in_left && iconv(cd, &in, &in_left, &next, &out_left) == (size_t)-1) {
+        if (errno == E2BIG && !out_size) { /* only counting: the scratch buffer is used again */
+            counted += (size_t)(next - scratch), next = scratch, out_left = sizeof scratch;
+            continue;
+        }
         if (errno != EILSEQ || !out_left)
             break;
         *next++ = '?', out_left--; /* a character that cannot be converted at all */
         in += 2, in_left -= 2;
     }
     iconv_close(cd);
-    return in_left ? 0 : (int)(next - (out_size ? out : scratch));
+    return in_left ? 0 : (int)(counted + (size_t)(next - (out_size ? out : scratch)));
 }
 
 typedef struct { unsigned int charset, code_page, font_signature[6]; } CHARSETINFO;

@@ -160,6 +160,11 @@ public class VpeControlTests : OpenDocument
         Assert.Equal((CharSet)204, _Vpe.CharSet);
         Assert.Equal(1251u, _Vpe.Codepage);
 
+        // Characters of two bytes each in a double-byte code page (GB2312's 936) reach the engine
+        // whole, not cut to the length of the text.
+        _Vpe.CharSet = (CharSet)134;
+        Assert.Equal(2 * 0.2, _Vpe.CreateTextBlock("木目").Width, 9);
+
         // A character set the system does not know leaves the code page at 0.
         _Vpe.CharSet = (CharSet)77;
         Assert.Equal(0u, _Vpe.Codepage);
