@@ -143,7 +143,8 @@ public class WeatherAddInTests : IDisposable
         TcpClient link = Accept();
         Assert.Equal("Connected", WeatherAddIn.GetStatus());
         Send(link, "ABP=29.92 Temp=77 RH=50 AA=1200 AH=1.5 GR=90 VP=0.45 DP=57 ADR=0.97 DA=1500 PA=-10 WD=90 WS=5 WG=8 AL=300");
-        WaitFor(() => "300".Equals(WeatherAddIn.GetAL()));
+        // CF is the last value a reading raises.
+        WaitFor(() => !"#N/A".Equals(WeatherAddIn.GetCF()));
 
         Assert.Equal(new object[] { "29.92", "77", "50", "1200", "1.5", "90", "0.45", "57", "0.97", "1500", "-10", "90", "5", "8", "300" },
             Array.ConvertAll(cells, cell => cell()));
@@ -152,7 +153,7 @@ public class WeatherAddInTests : IDisposable
 
         Send(link, "ABP=0 Temp=0 RH=0 WD=180");
         Send(link, "ABP=30 Temp=70 RH=40 WD=270");
-        WaitFor(() => "270".Equals(WeatherAddIn.GetWD()));
+        WaitFor(() => directions.Count == 2 && "270".Equals(WeatherAddIn.GetWD()));
         Assert.Equal(new[] { "90", "270" }, directions);
     }
 
