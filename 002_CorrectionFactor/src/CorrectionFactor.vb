@@ -17,6 +17,7 @@ Public Class CorrectionFactor
         Me.Left = My.Settings.Left
         Me.Top = My.Settings.Top
         Me.TopMost = My.Settings.TopMost
+        mnuKeepOnTop.Checked = Me.TopMost
         CorrectionGauge.MainScale.Max = My.Settings.Max
         CorrectionGauge.MainScale.Min = My.Settings.Min
     End Sub

@@ -16,6 +16,7 @@ Public Class ABP
         Me.Left = My.Settings.Left
         Me.Top = My.Settings.Top
         Me.TopMost = My.Settings.TopMost
+        mnuKeepOnTop.Checked = Me.TopMost
     End Sub
     Private Sub ABP_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
@@ -138,6 +139,7 @@ Module RegistrySettings
         ' "localhost" and 5555 apply only when the key exists but lacks the value. Without the
         ' key, the saved settings are kept.
         If Not rkProperties Is Nothing Then My.Settings.RemoteHost = CType(rkProperties.GetValue(REG_HOST, "localhost"), String)
+        If Not rkProperties Is Nothing Then rkProperties.Close()
 
         rkProperties = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(REG_PROPERTIES, False)
         If Not rkProperties Is Nothing Then My.Settings.RemotePort = CType(rkProperties.GetValue(REG_PORT, 5555), Integer)

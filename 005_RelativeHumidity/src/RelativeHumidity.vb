@@ -27,6 +27,7 @@ Public Class RelativeHumidity
 
         REM Always keep the gauge on top
         Me.TopMost = My.Settings.TopMost
+        mnuKeepOnTop.Checked = Me.TopMost
 
     End Sub
 
