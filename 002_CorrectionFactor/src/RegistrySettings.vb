@@ -13,6 +13,7 @@ Module RegistrySettings
         objRegKey = Registry.CurrentUser.OpenSubKey(REG_PROPERTIES, False)
         If objRegKey IsNot Nothing Then
             My.Settings.RemoteHost = objRegKey.GetValue(REG_HOST, "localhost")
+            objRegKey.Close()
         End If
 
         objRegKey = Registry.CurrentUser.OpenSubKey(REG_PROPERTIES, False)

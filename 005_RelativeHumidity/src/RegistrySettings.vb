@@ -14,6 +14,7 @@ Module RegistrySettings
         If Not reg Is Nothing Then
 
             My.Settings.RemoteHost = reg.GetValue(REG_HOST, "localhost")
+            reg.Close()
 
         End If
 

@@ -24,7 +24,7 @@ Public Class Weather
 
 	Private _CF As Single = 0
 	''' <summary>
-	''' Returns 0 when ABP is 0. At 59 °F, 29.92 in. Hg and no vapour pressure each factor is 1, so
+	''' Returns 0 when ABP is 0. At 60 °F, 29.92 in. Hg and no vapour pressure each factor is 1, so
 	''' CF is 1.
 	''' </summary>
 	Public ReadOnly Property CF As Double
