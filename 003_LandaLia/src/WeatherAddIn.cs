@@ -372,7 +372,7 @@ namespace LandaLia
         public static string GetVersion()
         {
             // Reports the assembly version, which may differ from a file or product version.
-            return Assembly.GetExecutingAssembly().GetName().Version.ToString(); ;
+            return Assembly.GetExecutingAssembly().GetName().Version.ToString();
         }
         
 

@@ -118,8 +118,7 @@ namespace ValbeLix.VpeInteractive {
 					return 0;
 				}
 
-				long size = VPEDLL.VpeGetStreamSize(hVpeStream);
-				return size;
+				return VPEDLL.VpeGetStreamSize(hVpeStream);
 			}
 		}
 
@@ -129,8 +128,7 @@ namespace ValbeLix.VpeInteractive {
 					return 0;
 				}
 
-				long pos = VPEDLL.VpeGetStreamPosition(hVpeStream);
-				return pos;
+				return VPEDLL.VpeGetStreamPosition(hVpeStream);
 			}
 			set {
 				if (hVpeStream == IntPtr.Zero) {

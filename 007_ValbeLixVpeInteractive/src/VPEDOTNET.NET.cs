@@ -212,7 +212,7 @@ namespace ValbeLix.VpeInteractive
                 // clicked.
                 if (hObj == 0)
                 {
-                    throw new InvalidOperationException("An underlaying VPE API routine has failed. Possible causes: Invalid arguments, conversion of datatype impossible, Out of Memory, File not Found, etc.");
+                    throw new InvalidOperationException(ErrorMessages.APIFailed);
                 }
                 return new TVPEObject(hObj);
             }
@@ -288,7 +288,7 @@ namespace ValbeLix.VpeInteractive
             nint hObj = VPEDLL.VpeCheckbox(hDocument, Left, Top, Right, Bottom);
             if (hObj == 0)
             {
-                throw new InvalidOperationException("An underlaying VPE API routine has failed. Possible causes: Invalid arguments, conversion of datatype impossible, Out of Memory, File not Found, etc.");
+                throw new InvalidOperationException(ErrorMessages.APIFailed);
             }
             return new TVPEObject(hObj);
         }
@@ -303,7 +303,7 @@ namespace ValbeLix.VpeInteractive
             nint hObj = VPEDLL.VpeRadioButtonGroup(hDocument, DefaultValue);
             if (hObj == 0)
             {
-                throw new InvalidOperationException("An underlaying VPE API routine has failed. Possible causes: Invalid arguments, conversion of datatype impossible, Out of Memory, File not Found, etc.");
+                throw new InvalidOperationException(ErrorMessages.APIFailed);
             }
             return new TVPEObject(hObj);
         }
@@ -318,7 +318,7 @@ namespace ValbeLix.VpeInteractive
             nint hObj = VPEDLL.VpeRadioButton(hDocument, Obj.ObjectHandle, Left, Top, Right, Bottom, Value);
             if (hObj == 0)
             {
-                throw new InvalidOperationException("An underlaying VPE API routine has failed. Possible causes: Invalid arguments, conversion of datatype impossible, Out of Memory, File not Found, etc.");
+                throw new InvalidOperationException(ErrorMessages.APIFailed);
             }
             return new TVPEObject(hObj);
         }
@@ -333,7 +333,7 @@ namespace ValbeLix.VpeInteractive
             nint hObj = VPEDLL.VpeFormFieldControl(hDocument, Left, Top, Right, Bottom, ConvertCodepage(Text));
             if (hObj == 0)
             {
-                throw new InvalidOperationException("An underlaying VPE API routine has failed. Possible causes: Invalid arguments, conversion of datatype impossible, Out of Memory, File not Found, etc.");
+                throw new InvalidOperationException(ErrorMessages.APIFailed);
             }
             return new TVPEObject(hObj);
         }

@@ -53,7 +53,7 @@ namespace ValbeLix.VpeInteractive {
 		public static Color IntToColor(int value) {
 			int R = value & 0x00FF;
 			int G = value & 0xFF00;
-			int B = (int)(value >> 16) & 0x00FF;
+			int B = (value >> 16) & 0x00FF;
 			return Color.FromArgb(unchecked((int)0xFF000000) | R << 16 | G | B);
 		}
 	}
