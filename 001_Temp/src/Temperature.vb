@@ -210,7 +210,7 @@ Public Class Temperature
   ''' <summary>
   ''' Data has come in from the Server
   ''' </summary>
-  Private Sub Ipport_OnDataIn(sender As Object, e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
+  Private Sub TCPClient_OnDataIn(sender As Object, e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
 
     'Process the incomming message
     weatherData = ProcessMessage(e.Text)

@@ -125,7 +125,7 @@ Public Class CorrectionFactor
         End Try
     End Sub
 
-    Private Sub Ipport_OnDataIn(ByVal sender As Object, ByVal e As TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
+    Private Sub TCPClient_OnDataIn(ByVal sender As Object, ByVal e As TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
         weatherData = ProcessMessage(e.Text)
         If weatherData IsNot Nothing Then
             ' Invoke runs UpdateGauge synchronously on the thread that owns the gauge.

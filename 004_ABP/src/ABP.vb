@@ -1,5 +1,4 @@
 Imports nsoftware.IPWorks
-Imports ChartFX.WinForms.Gauge
 
 Public Class ABP
     Private _MouseOffset As Point
@@ -27,8 +26,8 @@ Public Class ABP
         My.Settings.Left = Me.Left
         My.Settings.Top = Me.Top
         My.Settings.TopMost = Me.TopMost
-        My.Settings.Max = CType(ABPGauge.MainScale, Scale).Max
-        My.Settings.Min = CType(ABPGauge.MainScale, Scale).Min
+        My.Settings.Max = ABPGauge.MainScale.Max
+        My.Settings.Min = ABPGauge.MainScale.Min
         My.Settings.Save()
 
     End Sub
@@ -104,7 +103,7 @@ Public Class ABP
         End Try
 
     End Sub
-    Private Sub Ipport_OnDataIn(ByVal sender As Object, ByVal e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
+    Private Sub TCPClient_OnDataIn(ByVal sender As Object, ByVal e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
 
         weatherData = Communications.ProcessMessage(e.Text)
         If weatherData IsNot Nothing Then

@@ -11,7 +11,7 @@ Public Class RelativeHumidity
     ''' Network settings load first because ConnectToServer reads RemoteHost and RemotePort from
     ''' My.Settings.
     ''' </summary>
-    Private Sub Guage_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub RelativeHumidity_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         REM Get Network Settings from Registry 
         LoadNetworkSettings()
@@ -31,7 +31,7 @@ Public Class RelativeHumidity
 
     End Sub
 
-    Private Sub Guage_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub RelativeHumidity_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         DisconnectFromServer()
         ' Window bounds and TopMost saved here are what Load restores next time.
         My.Settings.Width = Me.Width
@@ -121,7 +121,7 @@ Public Class RelativeHumidity
         End Try
     End Sub
 
-    Private Sub Ipport_OnDataIn(sender As Object, e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
+    Private Sub TCPClient_OnDataIn(sender As Object, e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
 
         REM Convert the IPWorks message to a weather object
         weatherData = Communications.ProcessMessage(e.Text)

@@ -91,7 +91,7 @@ Public Class Wind
         End Try
     End Sub
 
-	Private Sub Ipport_OnDataIn(sender As System.Object, e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
+	Private Sub TCPClient_OnDataIn(sender As System.Object, e As nsoftware.IPWorks.TCPClientDataInEventArgs) Handles TCPClient.OnDataIn
 		weatherData = Communications.ProcessMessage(e.Text)
 		' Invoke runs UpdateGauge on the gauge's UI thread and waits for it. A message that yields
 		' Nothing still clears weatherData.
