@@ -197,18 +197,18 @@ Public Class Weather
     ''' DivideByZeroException when ABP is 0.
     ''' </summary>
     Public Sub CalculateWeather() ' Calculate weather from ABP, TEMP and RH
-        Dim d1 As Decimal = CDec(ABP) / 29.92D
+        Dim pressureRatio As Decimal = CDec(ABP) / 29.92D
         ' Close to 1 at 60°F (1.06804 - 60/881.756 ≈ 1.0000).
-        Dim v As Decimal = 1.06804D - (CDec(TEMP) / 881.7564589D)
+        Dim temperatureRatio As Decimal = 1.06804D - (CDec(TEMP) / 881.7564589D)
         ' °F to °C, so 68°F gives 20°C.
-        Dim d3 As Decimal = CDec(0.5555556F * (TEMP - 32.0F))
+        Dim celsius As Decimal = CDec(0.5555556F * (TEMP - 32.0F))
         ' At RH 100 this is 0, every correction below drops out, and DP equals TEMP.
-        Dim e As Decimal = CDec(1.0F - (0.01F * RH))
-        Dim dewPoint As Decimal = d3 - ((14.55D + (0.114D * d3)) * e)
-        Dim e1 As Decimal = (2.5D + (0.007D * d3)) * e
+        Dim dryness As Decimal = CDec(1.0F - (0.01F * RH))
+        Dim dewPoint As Decimal = celsius - ((14.55D + (0.114D * celsius)) * dryness)
+        Dim e1 As Decimal = (2.5D + (0.007D * celsius)) * dryness
         ' Decimal ^ yields a Double, hence the CDec back.
         dewPoint = dewPoint - CDec(e1 ^ 3)
-        e1 = (15.9D + (0.117D * d3)) * CDec(e ^ 14)
+        e1 = (15.9D + (0.117D * celsius)) * CDec(dryness ^ 14)
         dewPoint = dewPoint - e1
         dewPoint = dewPoint * 1.8D
 
@@ -216,21 +216,21 @@ Public Class Weather
 
         ' Calculate VP 
 
-        Dim e2 As Decimal = CDec(1.0007F + (0.00011716898F * ABP))
-        e2 = e2 * 0.1804903D
-        e2 = e2 * CDec(Math.Exp(CDbl(17.502D * d3 / (240.9D + d3))))
-        e2 = e2 * 0.01D * CDec(RH)
-        VP = CSng(e2)
+        Dim vaporPressure As Decimal = CDec(1.0007F + (0.00011716898F * ABP))
+        vaporPressure = vaporPressure * 0.1804903D
+        vaporPressure = vaporPressure * CDec(Math.Exp(CDbl(17.502D * celsius / (240.9D + celsius))))
+        vaporPressure = vaporPressure * 0.01D * CDec(RH)
+        VP = CSng(vaporPressure)
 
         ' Calculate AH from ABP, TEMP, RH
-        Dim z As Decimal = e2 / (CDec(ABP) - e2)
-        AH = CSng(z * 100D)
-        ' Equals 1 - z, the dry share of the pressure.
-        Dim d2 As Decimal = (CDec(ABP) - (CDec(ABP) * z)) / CDec(ABP)
-        Dim density As Decimal = d1 * v * d2
+        Dim vaporRatio As Decimal = vaporPressure / (CDec(ABP) - vaporPressure)
+        AH = CSng(vaporRatio * 100D)
+        ' Equals 1 - vaporRatio, the dry share of the pressure.
+        Dim dryRatio As Decimal = (CDec(ABP) - (CDec(ABP) * vaporRatio)) / CDec(ABP)
+        Dim density As Decimal = pressureRatio * temperatureRatio * dryRatio
 
         ' Calculate AA from ABP, TEMP, RH
-        Dim dc As Decimal = 29.92D * d1
+        Dim dc As Decimal = 29.92D * pressureRatio
         e1 = CDec(dc ^ 2)
         ' dc is ABP again here. At 29.92 this cubic gives about -1 ft, so PA is about zero at
         ' standard pressure.
@@ -242,19 +242,19 @@ Public Class Weather
         ' Single division, so ABP 0 gives infinity rather than an exception.
         GR = CSng(2.712248F * RH * Math.Exp(0.0355669F * TEMP)) / ABP
 
-        Dim x As Decimal = CDec(ABP ^ 2)
-        Dim alFactor As Decimal = (0.295366D - (0.00950999D * CDec(ABP)) + (0.00162101D * x) - (0.0000172464D * CDec(ABP) * x))
+        Dim abpSquared As Decimal = CDec(ABP ^ 2)
+        Dim alFactor As Decimal = (0.295366D - (0.00950999D * CDec(ABP)) + (0.00162101D * abpSquared) - (0.0000172464D * CDec(ABP) * abpSquared))
         dc = (1.13613D - (0.0022688D * (CDec(TEMP) + 1)))
-        ADR = CSng(alFactor * dc * d2)
+        ADR = CSng(alFactor * dc * dryRatio)
 
-        dc = 29.92D * alFactor * dc * d2
+        dc = 29.92D * alFactor * dc * dryRatio
         e1 = CDec(dc ^ 2)
         DA = CSng(49526.5D - 2776.38D * dc + 50.6445D * e1 - 0.440397D * dc * e1)
 
-        Dim g6 As Decimal = 29.235D / (CDec(ABP) - e2)
+        Dim dryPressureRatio As Decimal = 29.235D / (CDec(ABP) - vaporPressure)
         ' °C to kelvin over a 298 K reference.
-        Dim temp7 As Decimal = CDec(Math.Sqrt(CDbl((d3 + 273) / 298)))
-        Dim alcf As Decimal = ((1.18D * (g6 * temp7)) - 0.18D) * 1.0416D
+        Dim kelvinRatio As Decimal = CDec(Math.Sqrt(CDbl((celsius + 273) / 298)))
+        Dim alcf As Decimal = ((1.18D * (dryPressureRatio * kelvinRatio)) - 0.18D) * 1.0416D
 
 
         AltaLabCF = CSng(alcf)
