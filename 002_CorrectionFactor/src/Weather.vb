@@ -74,7 +74,7 @@ Public Class Weather
     Public Sub CalculateWeather()
         Dim tmppresstemp As Decimal
         Dim tmptemp As Decimal
-        Dim tmptemp2 As Decimal
+        Dim celsius As Decimal
         Dim tmppercent As Decimal
         Dim temp As Decimal
         Dim temp2 As Decimal
@@ -82,22 +82,22 @@ Public Class Weather
         tmppresstemp = CDec(ABP) / 29.92D
         tmptemp = 1.06804D - (CDec(Me.TEMP) / 881.7564589D)
         ' Celsius, so 77 °F gives 25.
-        tmptemp2 = 0.5555556F * (Me.TEMP - 32)
+        celsius = 0.5555556F * (Me.TEMP - 32)
         ' Dryness fraction. At RH 100 it is 0, every correction term drops out, and DP equals
         ' TEMP.
         tmppercent = 1 - 0.01F * RH
 
-        temp = tmptemp2 - ((14.55D + (0.114D * tmptemp2)) * tmppercent)
-        temp2 = (2.5D + (0.007D * tmptemp2)) * tmppercent
+        temp = celsius - ((14.55D + (0.114D * celsius)) * tmppercent)
+        temp2 = (2.5D + (0.007D * celsius)) * tmppercent
         temp = temp - CDec(temp2 ^ 3)
-        temp2 = (15.9D + (0.117D * tmptemp2)) * CDec(tmppercent ^ 14)
+        temp2 = (15.9D + (0.117D * celsius)) * CDec(tmppercent ^ 14)
         temp = temp - temp2
         temp = temp * 1.8D
         DP = temp + 32
 
         temp = 1.0007F + 0.00011716898F * ABP
         temp = temp * 0.1804903D
-        temp = temp * CDec(Exp((17.502D * tmptemp2) / (240.9D + tmptemp2)))
+        temp = temp * CDec(Exp((17.502D * celsius) / (240.9D + celsius)))
         temp = temp * 0.01D * CDec(RH)
         VP = temp
 
@@ -109,14 +109,14 @@ Public Class Weather
 
         tmp = (CDec(ABP) - (CDec(ABP) * tmp)) / CDec(ABP)
 
-        Dim tmp2 As Decimal
-        tmp2 = tmppresstemp * tmptemp * tmp
+        Dim densityRatio As Decimal
+        densityRatio = tmppresstemp * tmptemp * tmp
         tmppercent = 29.92D * tmppresstemp
         temp2 = CDec(tmppercent ^ 2)
         ' PA, AA and DA share this cubic, each fed a different pressure. At 29.92 it gives about
         ' -1.
         PA = (49526.5D - (2776.38D * tmppercent) + (50.6445D * temp2)) - (0.440397D * tmppercent * temp2)
-        tmppercent = 29.92D * tmp2
+        tmppercent = 29.92D * densityRatio
         temp2 = CDec(tmppercent ^ 2)
         AA = (49526.5D - (2776.38D * tmppercent) + (50.6445D * temp2)) - (0.440397D * tmppercent * temp2)
 
@@ -132,7 +132,7 @@ Public Class Weather
         DA = (49526.5D - (2776.38D * tmppercent) + (50.6445D * temp2)) - (0.440397D * tmppercent * temp2)
 
         tmppresstemp = 29.235D / (CDec(ABP) - temp)
-        tmptemp = Sqrt((tmptemp2 + 273) / 298)
+        tmptemp = Sqrt((celsius + 273) / 298)
         Dim tmp1 As Decimal
         tmp1 = ((1.18D * (tmppresstemp * tmptemp)) - 0.18D) * 1.0416D
 
